@@ -90,11 +90,11 @@ Public MustInherit Class BaseUndoRedoCommand
         ' CreateInstance calls the subclass's two-argument constructor, which reads the control's
         ' current value. Subclasses must call this before changing the control, so the Redo
         ' command holds the value being replaced.
-        AddCommand(UndoRedoCommandType.Redo, Activator.CreateInstance(Me.GetType, UndoRedoMonitor, UndoRedoControl))
+        AddCommand(UndoRedoCommandType.ctRedo, Activator.CreateInstance(Me.GetType, UndoRedoMonitor, UndoRedoControl))
     End Sub
 
     Public Overridable Sub Redo()
-        AddCommand(UndoRedoCommandType.Undo, Activator.CreateInstance(Me.GetType, UndoRedoMonitor, UndoRedoControl))
+        AddCommand(UndoRedoCommandType.ctUndo, Activator.CreateInstance(Me.GetType, UndoRedoMonitor, UndoRedoControl))
     End Sub
 
 #End Region
@@ -108,11 +108,11 @@ Public MustInherit Class BaseUndoRedoCommand
         ' Calls the subclass's three-argument constructor, so one must exist that accepts
         ' RedoData. Without it CreateInstance throws. The opposite command gets the data as given
         ' instead of reading the control.
-        AddCommand(UndoRedoCommandType.Redo, Activator.CreateInstance(Me.GetType, UndoRedoMonitor, UndoRedoControl, RedoData))
+        AddCommand(UndoRedoCommandType.ctRedo, Activator.CreateInstance(Me.GetType, UndoRedoMonitor, UndoRedoControl, RedoData))
     End Sub
 
     Public Overridable Sub Redo(ByVal UndoData As Object)
-        AddCommand(UndoRedoCommandType.Undo, Activator.CreateInstance(Me.GetType, UndoRedoMonitor, UndoRedoControl, UndoData))
+        AddCommand(UndoRedoCommandType.ctUndo, Activator.CreateInstance(Me.GetType, UndoRedoMonitor, UndoRedoControl, UndoData))
     End Sub
 
 #End Region

@@ -56,15 +56,15 @@ Public Class ListViewMonitor
         ' commands.
         If Not isPerformingUndoRedo Then
 
-            ' Check whether there is a change (label edit should return null when the
-            ' item labels are not changed; for some reason it doesn't return null, 
-            ' but returns the new text in place in the .Label; therefore, we use
+            ' Check whether there is a change (label edit returns null when the edit
+            ' is cancelled or the label is not changed, but it may also return the
+            ' unchanged text in .Label; therefore, we also compare with
             ' a stored reference of the label in a helper object; also, if the 
             ' text is actually changed, the initial label value needs to be changed
             ' as well because the ListView_BeforeLabelEdit is not called anymore (it
             ' should have been called again with new and old information)
 
-            If Not (Data.ItemIndex = e.Item And String.Equals(Data.LabelText, e.Label)) Then
+            If e.Label IsNot Nothing AndAlso Not (Data.ItemIndex = e.Item And String.Equals(Data.LabelText, e.Label)) Then
 
                 ' A change is detected. Add the current state (Undo) to the UndoStack
 

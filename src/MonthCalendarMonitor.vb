@@ -32,7 +32,7 @@ Public Class MonthCalendarMonitor
         ' Ignored during undo or redo, so applying a stored range does not record itself.
         If Not isPerformingUndoRedo Then
             LData = DirectCast(sender, MonthCalendar).SelectionRange
-            If Not Object.Equals(Data, LData) Then
+            If Data Is Nothing OrElse Not (Data.Start = LData.Start And Data.End = LData.End) Then
                 ' The command holds the range from before this change. The baseline then advances
                 ' to the new range.
                 AddCommand(UndoRedoCommandType.ctUndo, New MonthCalendarUndoRedoCommand(Me, DirectCast(sender, Control), Data))

@@ -17,7 +17,7 @@ Public Class RadioButtonUndoRedoCommand
     ''' <param name="AMonitorControl">Control that the instance is monitoring for Undo/Redo</param>
     Public Sub New(ByVal AUndoMonitor As BaseUndoRedoMonitor, ByVal AMonitorControl As Control)
         MyBase.New(AUndoMonitor, AMonitorControl)
-        Me.UndoRedoData = Me.Control.Checked 'grab then update
+        Me.UndoRedoData = Nothing 'no partner: only this button changes
     End Sub
 
     ''' <summary>

@@ -79,6 +79,11 @@ Public Class UndoRedoManagerTests
         Assert.True(a.Checked And Not b.Checked)
         manager.Redo()
         Assert.True(b.Checked And Not a.Checked)
+
+        manager.AddCommand(UndoRedoCommandType.ctUndo, New RadioButtonUndoRedoCommand(New RadioButtonMonitor(manager), b))
+        Assert.Equal("Change 'B'", Lines(manager.GetUndoStack())(0))
+        manager.Undo()
+        Assert.False(b.Checked)
     End Sub
 
     <Fact>

@@ -47,14 +47,13 @@ Public Class ListBoxMonitor
         If Not String.IsNullOrEmpty(ASelection) Then
             LSelectedList = New List(Of Integer)(Array.ConvertAll(ASelection.Split(","c), New Converter(Of String, Integer)(AddressOf Integer.Parse)))
             LListBox = CType(AListBox, ListBox)
-            ' 0=None, 1=SINGLE, 2=MULTISIMPLE, 3=MULTIEXTENDED
-            Select Case CType(LListBox.SelectionMode, Integer)
+            Select Case LListBox.SelectionMode
                 ' SelectionMode None: there is no selection to restore.
-                Case 0
-                Case 1
+                Case SelectionMode.None
+                Case SelectionMode.One
                     ' Single selection uses only the first stored index.
                     LListBox.SetSelected(LSelectedList(0) - 1, True)
-                Case 2, 3
+                Case SelectionMode.MultiSimple, SelectionMode.MultiExtended
                     ' Every item is explicitly set on or off, so items missing from the list end
                     ' up deselected.
                     For LIndex = 0 To LListBox.Items.Count - 1

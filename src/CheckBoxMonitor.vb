@@ -27,11 +27,11 @@ Public Class CheckBoxMonitor
     End Sub
 
     Private Sub Control_Leave(ByVal sender As Object, ByVal e As EventArgs)
-        Dim LEnterData As CheckState
-        LEnterData = DirectCast(sender, CheckBox).CheckState
+        Dim LLeaveData As CheckState
+        LLeaveData = DirectCast(sender, CheckBox).CheckState
         ' A command is recorded only if the state differs between Enter and Leave. The entry state
         ' is passed as a string.
-        If LEnterData <> Data Then
+        If LLeaveData <> Data Then
             AddCommand(UndoRedoCommandType.ctUndo, New CheckBoxUndoRedoCommand(Me, DirectCast(sender, Control), CStr(Data)))
         End If
     End Sub

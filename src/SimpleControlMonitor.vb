@@ -27,11 +27,11 @@ Public Class SimpleControlMonitor
     End Sub
 
     Private Sub Control_Leave(ByVal sender As Object, ByVal e As EventArgs)
-        Dim LEnterData As String
-        LEnterData = DirectCast(sender, Control).Text
+        Dim LLeaveData As String
+        LLeaveData = DirectCast(sender, Control).Text
         ' A command is recorded only if the text differs on Leave. It stores the entry value, so
         ' undoing restores what the field held before focus arrived.
-        If Not String.Equals(LEnterData, Data) Then
+        If Not String.Equals(LLeaveData, Data) Then
             AddCommand(UndoRedoCommandType.ctUndo, New SimpleControlUndoRedoCommand(Me, DirectCast(sender, Control), Data))
         End If
     End Sub
